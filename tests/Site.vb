@@ -34,6 +34,12 @@ Class Site
         Return Client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
     End Function
 
+    ' A page method called as the page's script calls it; returns its answer "d".
+    Function Method(Name As String, Json As String) As String
+        Dim answer = Client.PostAsync("/Dietary/DietaryHome.aspx/" & Name, New StringContent(Json, Text.Encoding.UTF8, "application/json")).Result
+        Return New Web.Script.Serialization.JavaScriptSerializer().Deserialize(Of Dictionary(Of String, String))(answer.Content.ReadAsStringAsync().Result)("d")
+    End Function
+
     ' The db_slno of each listed row, with its repeater item's name (ctl01, ctl02, ...).
     Shared Function Rows(Html As String) As Dictionary(Of Integer, String)
         Return Regex.Matches(Html, "RptrDietApp\$(ctl\d+)\$hdndbslno""[^>]* value=""(\d+)""").Cast(Of Match)().ToDictionary(

@@ -81,4 +81,39 @@ Public Class SiteTests
         Assert.Contains(left, Site.Rows(delta).Keys)
         Assert.DoesNotContain(first, Site.Rows(delta).Keys)
     End Sub
+
+    <Fact>
+    Sub DietDetailComesWithTheDietGroupColumnOnlyWhenAsked()
+        Dim sl = Book(NewCode(), Today)
+        AddItems(sl)
+        Dim withGroup = Site.Method("LoadPendList", "{""paramData"":{""Dbsno"":""" & sl & """,""NoParamDietGroup"":""N""}}")
+        Assert.Contains("<th style='width: 20%;'>Diet group</th>", withGroup)
+        Assert.Contains("<td>Diabetic</td><td>Breakfast</td><td>Soft</td><td>Idli</td><td><div id='triangle-down'></div></td>", withGroup)
+        Assert.Contains("stopprocess.png", withGroup)
+        Dim withoutGroup = Site.Method("LoadPendList", "{""paramData"":{""Dbsno"":""" & sl & """,""NoParamDietGroup"":""Y""}}")
+        Assert.DoesNotContain("Diet group", withoutGroup)
+        Assert.Contains("<td>Breakfast</td><td>Soft</td><td>Idli</td>", withoutGroup)
+    End Sub
+
+    <Fact>
+    Sub CancelDietCancelsAndTheListReloadsWithoutItOrAnswersFailure()
+        Dim sl = Book(NewCode(), Today)
+        Dim ip As String = Scalar("UPDATE dietbooking SET dbc_autorepeat = 'Y' WHERE db_slno = @p0 RETURNING ip_no", sl)
+        Assert.Contains(sl, Site.Rows(Site.Open()).Keys)
+        Assert.Equal("Success", Site.Method("CancelDiet", "{""paramData"":{""Dbsno"":""" & sl & """,""autorepeate"":""Y"",""ipno"":""" & ip & """}}"))
+        Assert.Equal("NYN", Flags(sl))
+        Assert.DoesNotContain(sl, Site.Rows(Site.Post("btnForDietCancel")).Keys)
+        Assert.Equal("failure", Site.Method("CancelDiet", "{""paramData"":{""Dbsno"":"""",""autorepeate"":""N"",""ipno"":""""}}"))
+    End Sub
+
+    <Fact>
+    Sub CheckDietSessionAnswersWhetherTheSignedInOutletIsAMarkedDietaryOutlet()
+        Dim user = NewCode()
+        Scalar("INSERT INTO useroutlet VALUES (@p0, 'NS1', 'H1', 'DT')", user)
+        Assert.Equal("N", Site.Method("CheckDietSession", "{}"))
+        Site.Open("/SignIn.axd?UserCode=" & user & "&Outletcode=NS1&HoCode=H1")
+        Assert.Equal("S", Site.Method("CheckDietSession", "{}"))
+        Site.Open("/SignIn.axd?UserCode=" & user & "&Outletcode=NS2&HoCode=H1")
+        Assert.Equal("N", Site.Method("CheckDietSession", "{}"))
+    End Sub
 End Class
