@@ -9,7 +9,7 @@ PG=/usr/lib/postgresql/15/bin
 dotnet build src/App.vbproj -nologo -v q
 
 pkill -f "nginx -c $RUN/nginx.conf" || true
-pkill -f "fastcgi-mono-server4.exe /applications=/:$ROOT/src/" || true
+pkill -f "fastcgi-mono-server4.exe .*tcp:127.0.0.1:$FCGI_PORT" || true
 runuser -u postgres -- $PG/pg_ctl -D $RUN/pg stop -m immediate >/dev/null 2>&1 || true
 rm -rf $RUN && mkdir -p $RUN/pg && chown postgres $RUN/pg
 runuser -u postgres -- $PG/initdb -D $RUN/pg -A trust -U postgres >/dev/null
