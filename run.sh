@@ -32,7 +32,7 @@ http {
   server {
     listen 127.0.0.1:$PORT;
     root $ROOT/src;
-    location ~* ^/img/(.+)\$ { alias $ROOT/src/img/\$1; }
+    rewrite "(?i)^/img/(.*)\$" /img/\$1;
     location / {
       include /etc/nginx/fastcgi_params;
       fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
