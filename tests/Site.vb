@@ -1,7 +1,3 @@
-Imports System.Net
-Imports System.Net.Http
-Imports System.Text.RegularExpressions
-
 ' The running site as a browser drives it: one session, the form's fields from the last page, async postbacks.
 Class Site
     Public Const Prefix = "ctl00$ContentPlaceHolder1$"
