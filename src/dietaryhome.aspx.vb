@@ -167,7 +167,7 @@ Partial Class Dietary_DietaryHome
             RptrDietApp.DataBind()
             If _dtdiet IsNot Nothing Then
                 If _dtdiet.Rows.Count > 0 Then
-                    RunScript("LoadPendList('" & hdnFrstDbsno.Value & "','" & _dtdiet.Rows(0)("ADVANCE") & "','" & _dtdiet.Rows(0)("SETTLED") & "','" & _dtdiet.Rows(0)("REFUND") & "','" & _dtdiet.Rows(0)("BALANCE") & "','" & _dtdiet.Rows(0)("pt_no") & "','" & _dtdiet.Rows(0)("ptc_ptname") & "','" & hdnParamNoDietGroup.Value & "');", True)
+                    RunScript("LoadPendList('" & hdnFrstDbsno.Value & "','" & _dtdiet.Rows(0)("ADVANCE") & "','" & _dtdiet.Rows(0)("SETTLED") & "','" & _dtdiet.Rows(0)("REFUND") & "','" & _dtdiet.Rows(0)("BALANCE") & "','" & _dtdiet.Rows(0)("pt_no") & "','" & HttpUtility.JavaScriptStringEncode(_dtdiet.Rows(0)("ptc_ptname").ToString()) & "','" & hdnParamNoDietGroup.Value & "');", True)
                 End If
 
             End If
@@ -227,11 +227,11 @@ Partial Class Dietary_DietaryHome
                     i = i + 1
                     AddFields = AddFields & "<tr  class='RwData'><td id='thsl' class='tblRwIndx'>" & i & "</td>"
                     If paramData("NoParamDietGroup") = "N" Then
-                        AddFields = AddFields & "<td>" & IIf(IsDBNull(row("DGC_DESC")), "", row("DGC_DESC")) & "</td>"
+                        AddFields = AddFields & "<td>" & HttpUtility.HtmlEncode(IIf(IsDBNull(row("DGC_DESC")), "", row("DGC_DESC"))) & "</td>"
                     End If
-                    AddFields = AddFields & "<td>" & row("CSC_DESC") & "</td>"
-                    AddFields = AddFields & "<td>" & row("DTC_DESC") & "</td>"
-                    AddFields = AddFields & "<td>" & row("FIC_DESC") & "</td>"
+                    AddFields = AddFields & "<td>" & HttpUtility.HtmlEncode(row("CSC_DESC")) & "</td>"
+                    AddFields = AddFields & "<td>" & HttpUtility.HtmlEncode(row("DTC_DESC")) & "</td>"
+                    AddFields = AddFields & "<td>" & HttpUtility.HtmlEncode(row("FIC_DESC")) & "</td>"
                     If IIf(IsDBNull(row("Extra_Item")), "N", row("Extra_Item")) = "Y" Then
                         AddFields = AddFields & "<td><div id='triangle-down'></div></td>"
                     Else

@@ -52,7 +52,7 @@ Public Class DataLayerTests
         Dim withoutGroup = Approval.LoadDietDetails(sl, "")
         Assert.Equal(2, withoutGroup.Rows.Count)
         Assert.False(withoutGroup.Columns.Contains("DGC_DESC"))
-        Assert.Equal("Idli", withoutGroup.Rows(0)("FIC_DESC"))
+        Assert.Equal("Idli & Sambar", withoutGroup.Rows(0)("FIC_DESC"))
     End Sub
 
     <Fact>

@@ -7,7 +7,7 @@ Public Class SiteTests
     Sub OpenListsTodaysPendingBookingsWithTheFirstSelected()
         Dim o = NewCode()
         Dim plain = Book(o, Today), withPhoto = Book(o, Today)
-        Scalar("UPDATE dietbooking SET dbc_dietchange = 'Y', dbc_diettype = 'N', dbn_totalcalory = 1850, dbc_remarks = 'Low salt' WHERE db_slno = @p0", plain)
+        Scalar("UPDATE dietbooking SET dbc_dietchange = 'Y', dbc_diettype = 'N', dbn_totalcalory = 1850, dbc_remarks = 'Salt < 2g' WHERE db_slno = @p0", plain)
         Scalar("UPDATE patient SET ptc_photo = 'p1.jpg' FROM dietbooking b WHERE b.db_slno = @p0 AND patient.pt_no = b.ip_no", withPhoto)
         Dim html = Site.Open()
         Dim rows = Site.Rows(html)
@@ -17,7 +17,7 @@ Public Class SiteTests
         Assert.Contains("src='../Img/PatientPhoto/p1.jpg'", html)
         Assert.Contains("Changeplan.png", html)
         Assert.Contains("classNVSquare", html)
-        Assert.Contains("Low salt", html)
+        Assert.Contains("Salt &lt; 2g", html)
         Assert.Contains("value=""" & Today.ToString("dd/MM/yyyy") & """", html)
         Assert.Contains("LoadPendList('" & rows.Keys.First() & "','1000.00','300.00','200.00','500.00','", html)
         Assert.Contains("$('#tblPatList tr:first-child').addClass('selectedCell')", html)
@@ -43,6 +43,7 @@ Public Class SiteTests
         Dim inRange = Book(o, day), stopped = Book(o, day.AddDays(1), "Y")
         Book(o, day.AddDays(2))
         Book(NewCode(), day)
+        Dim ip As String = Scalar("UPDATE patient SET ptc_ptname = 'D''Souza' FROM dietbooking b WHERE b.db_slno = @p0 AND patient.pt_no = b.ip_no RETURNING pt_no", inRange)
         Site.Open()
         Site.Fields(Site.Prefix & "txtFromdate") = "10/05/2030"
         Site.Fields(Site.Prefix & "txtTodate") = "11/05/2030"
@@ -50,6 +51,8 @@ Public Class SiteTests
         Dim delta = Site.Post("btnShow")
         Assert.Equal({inRange, stopped}, Site.Rows(delta).Keys.ToArray())
         Assert.Contains("NSOutlet();", delta)
+        Assert.Contains("D&#39;Souza", delta)
+        Assert.Contains("','" & ip & "','D\u0027Souza','N');", delta)
     End Sub
 
     <Fact>
@@ -88,11 +91,11 @@ Public Class SiteTests
         AddItems(sl)
         Dim withGroup = Site.Method("LoadPendList", "{""paramData"":{""Dbsno"":""" & sl & """,""NoParamDietGroup"":""N""}}")
         Assert.Contains("<th style='width: 20%;'>Diet group</th>", withGroup)
-        Assert.Contains("<td>Diabetic</td><td>Breakfast</td><td>Soft</td><td>Idli</td><td><div id='triangle-down'></div></td>", withGroup)
+        Assert.Contains("<td>Diabetic</td><td>Breakfast</td><td>Soft</td><td>Idli &amp; Sambar</td><td><div id='triangle-down'></div></td>", withGroup)
         Assert.Contains("stopprocess.png", withGroup)
         Dim withoutGroup = Site.Method("LoadPendList", "{""paramData"":{""Dbsno"":""" & sl & """,""NoParamDietGroup"":""Y""}}")
         Assert.DoesNotContain("Diet group", withoutGroup)
-        Assert.Contains("<td>Breakfast</td><td>Soft</td><td>Idli</td>", withoutGroup)
+        Assert.Contains("<td>Breakfast</td><td>Soft</td><td>Idli &amp; Sambar</td>", withoutGroup)
     End Sub
 
     <Fact>

@@ -29,7 +29,7 @@ Module TestData
         Scalar("INSERT INTO dietgroup VALUES ('G1', 'Diabetic') ON CONFLICT DO NOTHING;" &
                " INSERT INTO supplytime VALUES ('S1', 'Breakfast') ON CONFLICT DO NOTHING;" &
                " INSERT INTO diettype VALUES ('T1', 'Soft') ON CONFLICT DO NOTHING;" &
-               " INSERT INTO fooditem VALUES ('F1', 'Idli') ON CONFLICT DO NOTHING;" &
+               " INSERT INTO fooditem VALUES ('F1', 'Idli & Sambar') ON CONFLICT DO NOTHING;" &
                " INSERT INTO dietbookingdetail (db_slno, dg_code, cs_code, dt_code, fi_code, extra_item, dbc_stop, dcn_qty)" &
                " VALUES (@p0, 'G1', 'S1', 'T1', 'F1', 'Y', 'Y', 2), (@p0, NULL, 'S1', 'T1', 'F1', 'N', 'N', 1)", Dbsno)
     End Sub

@@ -208,7 +208,7 @@ Public Class dietary_dietaryhome_aspx
         target.SetDataBoundString(4, System.Convert.ToString(IIf(Me.Eval("PatientPhoto").ToString() = "", "../Img/nophoto.png", Me.Eval("Photo") & Me.Eval("PatientPhoto")), System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(5, System.Convert.ToString(Me.Eval("Pt_No"), System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(6, System.Convert.ToString(Me.Eval("ip_no"), System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(7, System.Convert.ToString(Container.DataItem("ptc_ptname"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(7, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(Container.DataItem("ptc_ptname"), System.Globalization.CultureInfo.CurrentCulture)))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
@@ -314,7 +314,7 @@ Public Class dietary_dietaryhome_aspx
         Dim Container As System.Web.UI.WebControls.RepeaterItem
         Dim target As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        target.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("DBC_REMARKS"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(Container.DataItem("DBC_REMARKS"), System.Globalization.CultureInfo.CurrentCulture)))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
