@@ -32,7 +32,7 @@ Partial Class Dietary_DietaryHome
         Try
             Dim _IndentBLL As New Cylaza.Mediware.CAS.Domain.IndentBLL
             Dim HoCode, Outletcode, UserCode As String
-            Dim _dtpharmcyMapped As New DataTable
+            Dim _dtOutletMapped As New DataTable
             UserCode = HttpContext.Current.Session("UserCode").ToString()
             If HttpContext.Current.Session("Outletcode").ToString().Trim() <> "" Then
                 Outletcode = HttpContext.Current.Session("Outletcode").ToString()
@@ -41,8 +41,8 @@ Partial Class Dietary_DietaryHome
             End If
             HoCode = HttpContext.Current.Session("HoCode").ToString()
 
-            _dtpharmcyMapped = _IndentBLL.GetMarkedOulets(UserCode, Outletcode, HoCode, "DT", "")
-            If (_dtpharmcyMapped.Rows.Count > 0) Then
+            _dtOutletMapped = _IndentBLL.GetMarkedOulets(UserCode, Outletcode, HoCode, "DT", "")
+            If (_dtOutletMapped.Rows.Count > 0) Then
                 Return "S"
             Else
                 Return "N"
@@ -101,7 +101,7 @@ Partial Class Dietary_DietaryHome
         Dim _dtdiet As New DataTable
         Dim _hosdto As New HospitalSettingsDto
         Dim _settingsBLL As New SettingsBLL
-        Dim Newrow As DataColumn
+        Dim PhotoColumn As DataColumn
         Dim dtFrom As DateTime
         Dim dtTo As DateTime
 
@@ -148,10 +148,10 @@ Partial Class Dietary_DietaryHome
             _hosdto = _settingsBLL.GetHospitalSettings()
 
             _dtdiet = _dietApprovalbll.LoadDietApprovalList(OutletNo, dtFrom, dtTo, Stopped, "")
-            Newrow = New DataColumn
-            Newrow.ColumnName = "Photo"
-            Newrow.DefaultValue = _hosdto.WebImagePath + "/PatientPhoto/"
-            _dtdiet.Columns.Add(Newrow)
+            PhotoColumn = New DataColumn
+            PhotoColumn.ColumnName = "Photo"
+            PhotoColumn.DefaultValue = _hosdto.WebImagePath + "/PatientPhoto/"
+            _dtdiet.Columns.Add(PhotoColumn)
 
             If _dtdiet.Rows.Count > 0 Then
                 hdnFrstDbsno.Value = _dtdiet.Rows(0)("db_slno")
@@ -199,16 +199,16 @@ Partial Class Dietary_DietaryHome
     <WebMethod()>
     Public Shared Function LoadPendList(paramData As Dictionary(Of String, String)) As String
 
-        Dim _dltDtl As New DataTable
+        Dim _dtDtl As New DataTable
         Dim _dietApprovalbll As New Cylaza.Mediware.CAS.Domain.DietApprovalBLL
         Dim AddFields As String
         Dim i As Integer = 0
         Try
             If paramData("Dbsno") <> "" Then
                 If paramData("NoParamDietGroup") = "N" Then
-                    _dltDtl = _dietApprovalbll.LoadDietDetl(paramData("Dbsno"), "")
+                    _dtDtl = _dietApprovalbll.LoadDietDetl(paramData("Dbsno"), "")
                 Else
-                    _dltDtl = _dietApprovalbll.LoadDietDetails(paramData("Dbsno"), "")
+                    _dtDtl = _dietApprovalbll.LoadDietDetails(paramData("Dbsno"), "")
                 End If
             End If
             AddFields = "<table id='tblDietDtl' class='CommonTable dataTable' border='0' cellspacing='0' style='width:100%;padding:0px;margin-top:0px !important;' >"
@@ -221,9 +221,9 @@ Partial Class Dietary_DietaryHome
             AddFields = AddFields & "<th style='width: 10%;text-align:center'>Quantity</th>"
             AddFields = AddFields & "<th style='display:none;'>HiidenFields</th></tr></thead>"
 
-            If _dltDtl.Rows.Count > 0 Then
+            If _dtDtl.Rows.Count > 0 Then
                 AddFields = AddFields & "<tbody>"
-                For Each row In _dltDtl.Rows
+                For Each row In _dtDtl.Rows
                     i = i + 1
                     AddFields = AddFields & "<tr  class='RwData'><td id='thsl' class='tblRwIndx'>" & i & "</td>"
                     If paramData("NoParamDietGroup") = "N" Then
