@@ -70,7 +70,6 @@ Partial Class Dietary_DietaryHome
                 lblCP.Visible = True
             End If
         End If
-        Dim _storeBLL As New PharmacyStoreBLL
         Dim Dt As DataTable
         Dt = _storeBLL.GetInventorySettingsForHospital()
         If Dt.Rows.Count > 0 Then
@@ -297,7 +296,6 @@ Partial Class Dietary_DietaryHome
             With RptrDietApp
                 Dim ChkAprv As HtmlInputCheckBox
                 For i = 0 To RptrDietApp.Items.Count - 1
-                    ChkAprv = New HtmlInputCheckBox
                     ChkAprv = CType(.Items(i).FindControl("chkApprove"), HtmlInputCheckBox)
                     If ChkAprv.Checked = True Then
                         ApproveList.Add(CType(.Items(i).FindControl("hdndbslno"), HtmlInputHidden).Value.Trim())
